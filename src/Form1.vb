@@ -14,7 +14,7 @@ Public Class Form1
         MainGame.Show()
     End Sub
 
-    Private Sub Timer_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer_Tick(sender As Object, e As EventArgs) Handles Timer.Tick
         cot = cot + 1
     End Sub
 

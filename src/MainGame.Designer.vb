@@ -35,7 +35,6 @@ Partial Class MainGame
         Me.Label1.Location = New System.Drawing.Point(320, 5)
         Me.Label1.MaximumSize = New System.Drawing.Size(100, 100)
         Me.Label1.Name = "Label1"
-        Me.Label1.ShortcutsEnabled = False
         Me.Label1.Size = New System.Drawing.Size(45, 62)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = "0"
