@@ -14,18 +14,21 @@ Public Class FormsTests
     Public Sub StartShowsForm1ThenMainGameAndEndsWhenForm1Closes()
         Dim app = Activator.CreateInstance(GetType(Form1).Assembly.GetType("SpeedClick.My.MyApplication"))
         Dim titles As New List(Of String)
-        Dim poll As New Timer With {.Interval = 200}
-        AddHandler poll.Tick, Sub()
-                                  poll.Stop()
-                                  For Each f As Form In Application.OpenForms
-                                      titles.Add(f.Text)
-                                  Next
-                                  Application.OpenForms("Form1").Close()
-                              End Sub
-        poll.Start()
-        app.Run(New String() {})
+        Dim stillRunning = False
+        Using poll As New Timer With {.Interval = 500}
+            ' The first tick closes Form1; a second one only comes if that did not end the program.
+            AddHandler poll.Tick, Sub()
+                                      If titles.Count > 0 Then stillRunning = True : Application.Exit() : Return
+                                      For Each f As Form In Application.OpenForms
+                                          titles.Add(f.Text)
+                                      Next
+                                      Application.OpenForms("Form1").Close()
+                                  End Sub
+            poll.Start()
+            app.Run(New String() {})
+        End Using
         Assert.Equal({"SpeedClick", "Form2"}, titles)
-        Assert.Empty(Application.OpenForms.OfType(Of Form1))
+        Assert.False(stillRunning)
     End Sub
 
     <Fact>
