@@ -4,7 +4,7 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.AutoScaleDimensions = New System.Drawing.SizeF(120.0!, 120.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
-        Timer.Interval = DateTime.Now.Millisecond
+        Timer.Interval = Math.Max(1, DateTime.Now.Millisecond)
     End Sub
 
     ''' <summary>

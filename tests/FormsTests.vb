@@ -48,6 +48,10 @@ Public Class FormsTests
     <Fact>
     Public Sub Form1AddsTwoForAClickAndOneForATimerTick()
         Using form As New Form1
+            ' Loading at clock millisecond 0 must not set the Timer's Interval to 0.
+            Do
+            Loop Until DateTime.Now.Millisecond = 0
+            Raise(form, "OnLoad", EventArgs.Empty)
             Raise(form, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             Raise(form, "OnClick", EventArgs.Empty)
             Assert.Equal(2, Cot(form))
